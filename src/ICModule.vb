@@ -2,7 +2,7 @@
 ''' Every lookup reads the company database via dsnCompType and dsnCompStr, sorted by a description
 ''' or name column.
 ''' </summary>
-Module ICModule
+Public Module ICModule
     Public Function GetProjects() As DataTable
         Return getdata(dsnCompType, dsnCompStr, "select * from glprojects order by projdesc")
     End Function
