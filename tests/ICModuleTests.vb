@@ -6,21 +6,19 @@ Public Class ICModuleTests
     Shared Sub New()
         dsnCompType = "Mono.Data.Sqlite"
         dsnCompStr = "Data Source=" & Path.GetTempFileName()
-        Dim factory As DbProviderFactory = DbProviderFactories.GetFactory(dsnCompType)
-        Using conn As DbConnection = factory.CreateConnection()
+        Using conn As DbConnection = DbProviderFactories.GetFactory(dsnCompType).CreateConnection()
             conn.ConnectionString = dsnCompStr
             conn.Open()
             Dim cmd As DbCommand = conn.CreateCommand()
             cmd.CommandText = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "company.sql"))
             cmd.ExecuteNonQuery()
             For Each table As String In {"glprojects", "icitems", "icitemgroup", "icitemtype", "icitemctrl"}
-                For Each row As String() In {({"C", "Alpha"}), ({"A", "Gamma"}), ({"B", "Beta"})}
+                For Each row As String In {"C Alpha", "A Gamma", "B Beta"}
                     cmd = conn.CreateCommand()
-                    cmd.CommandText = "insert into " & table & " values (@code, @desc)"
-                    For i As Integer = 0 To 1
+                    cmd.CommandText = "insert into " & table & " values (?, ?)"
+                    For Each value As String In row.Split(" "c)
                         Dim p As DbParameter = cmd.CreateParameter()
-                        p.ParameterName = If(i = 0, "@code", "@desc")
-                        p.Value = row(i)
+                        p.Value = value
                         cmd.Parameters.Add(p)
                     Next
                     cmd.ExecuteNonQuery()
